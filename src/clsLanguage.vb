@@ -101,7 +101,7 @@ Public Class clsLanguage
     End Class
 
     Public Shared Function GetValue(ByVal label As String, ByVal defaultValue As String) As String
-        If IsNothing(cLang) Then Return defaultValue
+        If IsNothing(cLang) OrElse IsNothing(cLang.colLines) Then Return defaultValue
 
         ' The lines are scanned in file order, so when a label appears twice the first one
         ' wins.
