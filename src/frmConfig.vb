@@ -102,10 +102,14 @@ Public Class frmConfig
     Private Sub cmdChgPass_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdChgPass.Click
         Me.Hide()
         My.Forms.frmSetPass.Ini(Me)
+        ' The password dialog ends by hiding, which leaves this form disabled under Mono.
+        Me.Enabled = True
     End Sub
 
     Private Sub cmdChangeLanguage_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdChangeLanguage.Click
         My.Forms.frmLanguage.Ini()
+        ' The language dialog ends by hiding, which leaves this form disabled under Mono.
+        Me.Enabled = True
         ' Both this form and the main form relabel after the language dialog closes.
         Me.SetLanguage()
         My.Forms.frmMain.SetLanguage()
