@@ -62,8 +62,9 @@ Public Class LoginTests
     End Sub
 
     ''' <summary>
-    ''' Run as the user runs it, since both end the program: a wrong password is logged and ends it
-    ''' after its message, an empty one ends it at once.
+    ''' Run as the user runs it, since each ends the program: a wrong password is logged and ends it
+    ''' after its message, an empty one ends it at once, and so does a double-click that copies a
+    ''' password when so configured.
     ''' </summary>
     <Fact>
     Public Sub WrongOrEmptyPasswordEndsTheProgram()
@@ -79,6 +80,7 @@ Public Class LoginTests
         Next
         NombreArchivo = Path.Combine(dir, "pass.dat")
         logFile = Path.Combine(dir, "log.dat")
+        NombreArchivoConfig = Path.Combine(dir, "config.dat")
         Guardar("clave", {"Banco", "pb", "bank.com", "ana"})
 
         Dim programa As Process = Iniciar(dir)
@@ -96,6 +98,13 @@ Public Class LoginTests
         Teclas("key Return")
         Assert.True(programa.WaitForExit(10000))
         Assert.False(File.Exists(logFile))
+
+        ConfigDoubleClickBehavior = 0
+        ConfigCloseAfterGrabbingPassword = 1
+        clsPass.SaveConfig()
+        programa = Iniciar(dir)
+        Teclas("type --delay 50 clave", "key Return", "search --sync --onlyvisible --name ""^Password.NET 1.70$"" mousemove --window %1 40 72 click --repeat 2 --delay 100 1")
+        Assert.True(programa.WaitForExit(10000))
     End Sub
 
     Private Function Iniciar(ByVal dir As String) As Process
