@@ -103,13 +103,13 @@ Public Class LoginTests
         ConfigCloseAfterGrabbingPassword = 1
         clsPass.SaveConfig()
         programa = Iniciar(dir)
-        Teclas("type --delay 50 clave", "key Return", "search --sync --onlyvisible --name ""^Password.NET 1.70$"" mousemove --window %1 40 72 click --repeat 2 --delay 100 1")
+        Teclas("type --delay 50 clave", "key Return", "search --sync --onlyvisible --pid " & programa.Id & " --name ""^Password.NET 1.70$"" sleep 1 mousemove --window %1 40 72 click --repeat 2 --delay 100 1")
         Assert.True(programa.WaitForExit(10000))
     End Sub
 
     Private Function Iniciar(ByVal dir As String) As Process
         Dim p As Process = Process.Start(New ProcessStartInfo("mono", "Passwords.exe") With {.WorkingDirectory = dir, .UseShellExecute = False})
-        Teclas("search --sync --onlyvisible --name ^Password.NET$ windowfocus")
+        Teclas("search --sync --onlyvisible --pid " & p.Id & " --name ^Password.NET$ windowfocus sleep 1")
         Return p
     End Function
 
