@@ -71,10 +71,11 @@ Public Class frmMain
     End Sub
 
     Private Sub mnuOpenUrl_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuOpenUrl.Click
-        If IsNothing(Seleccionado) OrElse Not EsURL(Seleccionado.GetDetail) Then Exit Sub
+        Dim cPass As clsPass = Seleccionado()
+        If IsNothing(cPass) OrElse Not EsURL(cPass.GetDetail) Then Exit Sub
         Try
             ' As in frmView, an address that cannot be opened is ignored.
-            Process.Start(Seleccionado.GetDetail)
+            Process.Start(cPass.GetDetail)
         Catch ex As Exception
         End Try
     End Sub
