@@ -68,8 +68,8 @@ Public Class LoginTests
     ''' </summary>
     <Fact>
     Public Sub WrongOrEmptyPasswordEndsTheProgram()
-        Dim dir As String = Path.GetDirectoryName(NuevaCarpeta())
-        dir = Path.Combine(dir, Path.GetFileNameWithoutExtension(Path.GetRandomFileName))
+        ' The program is copied into the new data folder, since it writes its data files beside itself.
+        Dim dir As String = NuevaCarpeta()
         Directory.CreateDirectory(Path.Combine(dir, "lang"))
         Dim bin As String = AppDomain.CurrentDomain.BaseDirectory
         For Each f As String In Directory.GetFiles(bin, "Passwords.exe*").Concat(Directory.GetFiles(bin, "*.dll").Where(Function(x) Not Path.GetFileName(x).StartsWith("xunit") AndAlso Not Path.GetFileName(x).StartsWith("Microsoft.")))
@@ -78,9 +78,6 @@ Public Class LoginTests
         For Each f As String In Directory.GetFiles(Path.Combine(bin, "lang"))
             File.Copy(f, Path.Combine(dir, "lang", Path.GetFileName(f)))
         Next
-        NombreArchivo = Path.Combine(dir, "pass.dat")
-        logFile = Path.Combine(dir, "log.dat")
-        NombreArchivoConfig = Path.Combine(dir, "config.dat")
         Guardar("clave", {"Banco", "pb", "bank.com", "ana"})
 
         Dim programa As Process = Iniciar(dir)
