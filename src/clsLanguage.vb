@@ -46,6 +46,7 @@ Public Class clsLanguage
             If Not IsNothing(lline) Then col.Add(lline)
 
         End While
+        sr.Close()
 
         Return col
     End Function
