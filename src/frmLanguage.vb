@@ -57,7 +57,7 @@ Public Class frmLanguage
                 Exit Sub
             End If
         Next
-        cmbLanguage.SelectedText = 0
+        cmbLanguage.SelectedIndex = 0
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
