@@ -39,7 +39,7 @@ Public Class frmView
         If EsURL(Me.txtDetail.Text) Then
             Me.cmdCopyDetail.Text = clsLanguage.GetValue("OpenUrlMenu", "Open URL")
         Else
-            Me.cmdCopyDetail.Text = "Copy"
+            Me.cmdCopyDetail.Text = clsLanguage.GetValue("CopyToClipboard", "Copy")
         End If
         Call Me.ShowDialog(frmMain)
     End Sub
