@@ -58,18 +58,14 @@ Public Class clsPass
         Return Encontrado
     End Function
     Public Shared Function GetFileVersion(ByVal txt As String) As String
-        Dim version As String
-        version = Mid(txt, 26)
-        Return version
+        Return Mid(txt, 26)
     End Function
     Public Shared Sub LoadPasswords()
         Dim n As Integer
-        Dim pos As Integer
         Dim i As Integer
         Dim pass As Kryptic.Kryptic
         Dim archivo As StreamReader
         Dim linea As String
-        Dim linea_anterior As String
         Dim col As Collection
         Dim contador As Integer
         Dim version As String
@@ -77,9 +73,7 @@ Public Class clsPass
         Dim coltext As String
         Dim first_line As String
         Dim cifrado_utf8 As Boolean
-        Dim cryptedtext As String
 
-        cryptedtext = ""
         first_line = ""
         line = ""
         contador = 1
@@ -87,7 +81,7 @@ Public Class clsPass
         cifrado_utf8 = False
 
         colPasswords = New Collection
-        Dim objPass As New clsPass
+        Dim objPass As clsPass
 
         coltext = ""
         If Not File.Exists(NombreArchivo) Then
@@ -96,11 +90,9 @@ Public Class clsPass
 
         pass = New Kryptic.Kryptic
         archivo = New StreamReader(NombreArchivo)
-        pos = 0
         col = New Collection
         linea = ""
 
-        first_line = ""
         While Not (archivo.EndOfStream)
             If contador = 1 Then
                 linea = archivo.ReadLine
@@ -168,10 +160,6 @@ Public Class clsPass
             Beep()
         End If
 
-        linea_anterior = ""
-        pos = 0
-        i = 0
-
         Select Case version
             Case "1.2"
                 n = col.Count / 3
@@ -235,21 +223,13 @@ Public Class clsPass
         Return col
     End Function
     Public Shared Function LoadToDo() As String
-        Dim n As Integer
-        Dim pos As Integer
-        Dim i As Integer
         Dim pass As Kryptic.Kryptic
         Dim archivo As StreamReader
         Dim linea As String
-        Dim linea_anterior As String
-        Dim col As Collection
         Dim contador As Integer
-        Dim line As String
         Dim textread As String
         Dim first_line As String
         Dim cifrado_utf8 As Boolean
-
-        Dim Todo As New clsPass
 
         If Not File.Exists(NombreArchivoToDo) Then
             Return ""
@@ -257,10 +237,6 @@ Public Class clsPass
 
         pass = New Kryptic.Kryptic
         archivo = New StreamReader(NombreArchivoToDo)
-        pos = 0
-        col = New Collection
-
-        line = ""
         linea = ""
         contador = 1
         first_line = ""
@@ -303,19 +279,13 @@ Public Class clsPass
     End Function
 
     Public Shared Sub SaveToDo(ByVal todo As String)
-        Dim n As Integer
         Dim pass As Kryptic.Kryptic
-        Dim m As Integer
-        Dim i As Integer
         Dim archivo As StreamWriter
-        Dim texto As String
-        Dim todoItem As clsPass
         If File.Exists(NombreArchivoToDo) Then
             My.Computer.FileSystem.DeleteFile(NombreArchivoToDo)
         End If
         pass = New Kryptic.Kryptic
         archivo = New StreamWriter(NombreArchivoToDo)
-        todoItem = New clsPass
         archivo.WriteLine("U")
         archivo.WriteLine(pass.EncryptUTF8(GetAppPass(True), GetAppPass(True)))
         archivo.WriteLine(pass.EncryptUTF8(todo, GetAppPass(True)))
@@ -323,10 +293,7 @@ Public Class clsPass
     End Sub
     Public Shared Sub SavePasswords()
 
-        Dim n As Integer
         Dim pass As Kryptic.Kryptic
-        Dim m As Integer
-        Dim i As Integer
         Dim archivo As StreamWriter
         Dim texto As String
         Dim objPass As clsPass
@@ -342,7 +309,6 @@ Public Class clsPass
         texto = ""
         Try
             pass = New Kryptic.Kryptic
-            objPass = New clsPass
 
             'algo de cifrado via pass, que no me hace falta nada mas que lo de siempre, PERO unicode.
             archivo.WriteLine("U")
@@ -383,11 +349,7 @@ Public Class clsPass
     End Sub
 
     Public Shared Sub SaveConfig()
-        Dim n As Integer
-        Dim m As Integer
-        Dim i As Integer
         Dim archivo As StreamWriter
-        Dim texto As String
 
         If File.Exists(NombreArchivoConfig) Then
             My.Computer.FileSystem.DeleteFile(NombreArchivoConfig)
