@@ -63,7 +63,7 @@ Public Class clsPass
     Public Shared Sub LoadPasswords()
         Dim n As Integer
         Dim i As Integer
-        Dim pass As Kryptic.Kryptic
+        Dim fileKryptic As Kryptic.Kryptic
         Dim archivo As StreamReader
         Dim linea As String
         Dim col As Collection
@@ -88,7 +88,7 @@ Public Class clsPass
             Exit Sub
         End If
 
-        pass = New Kryptic.Kryptic
+        fileKryptic = New Kryptic.Kryptic
         archivo = New StreamReader(NombreArchivo)
         col = New Collection
         linea = ""
@@ -106,7 +106,7 @@ Public Class clsPass
                 If cifrado_utf8 Then
                     line = line & archivo.ReadLine
                 Else
-                    linea = pass.Decrypt(first_line, GetAppPass(cifrado_utf8))
+                    linea = fileKryptic.Decrypt(first_line, GetAppPass(cifrado_utf8))
                     If linea <> GetAppPass(cifrado_utf8) Then
                         SaveLogAttempt(GetRealAppPass)
                         MessageBox.Show(clsLanguage.GetValue("WrongPasswordMessage", "Wrong password"))
@@ -117,7 +117,7 @@ Public Class clsPass
                 If cifrado_utf8 Then
                     line = line & archivo.ReadLine
                 Else
-                    coltext = pass.Decrypt(archivo.ReadLine, GetAppPass(cifrado_utf8))
+                    coltext = fileKryptic.Decrypt(archivo.ReadLine, GetAppPass(cifrado_utf8))
                     If Left(coltext, 25) = "PasswordNetVersionNumber:" Then
                         version = GetFileVersion(coltext)
                     Else
@@ -129,16 +129,16 @@ Public Class clsPass
                 If cifrado_utf8 Then
                     line = line & archivo.ReadLine
                 Else
-                    col.Add(pass.Decrypt(archivo.ReadLine, GetAppPass(cifrado_utf8)))
+                    col.Add(fileKryptic.Decrypt(archivo.ReadLine, GetAppPass(cifrado_utf8)))
                 End If
 
             End If
             contador += 1
         End While
-        Dim vercifrado As String
+        Dim descifrado As String
         If cifrado_utf8 Then
-            vercifrado = pass.DecryptUTF8(line, GetAppPass(cifrado_utf8))
-            col = LinesToCol(vercifrado, LineBreak)
+            descifrado = fileKryptic.DecryptUTF8(line, GetAppPass(cifrado_utf8))
+            col = LinesToCol(descifrado, LineBreak)
             If col.Count < 2 Then
                 SaveLogAttempt(GetRealAppPass)
                 MessageBox.Show(clsLanguage.GetValue("WrongPasswordMessage", "Wrong password"))
@@ -223,7 +223,7 @@ Public Class clsPass
         Return col
     End Function
     Public Shared Function LoadToDo() As String
-        Dim pass As Kryptic.Kryptic
+        Dim fileKryptic As Kryptic.Kryptic
         Dim archivo As StreamReader
         Dim linea As String
         Dim contador As Integer
@@ -235,7 +235,7 @@ Public Class clsPass
             Return ""
         End If
 
-        pass = New Kryptic.Kryptic
+        fileKryptic = New Kryptic.Kryptic
         archivo = New StreamReader(NombreArchivoToDo)
         linea = ""
         contador = 1
@@ -252,13 +252,13 @@ Public Class clsPass
                 End If
             ElseIf contador = 2 Then
                 If cifrado_utf8 Then
-                    linea = pass.DecryptUTF8(archivo.ReadLine, GetAppPass(cifrado_utf8))
+                    linea = fileKryptic.DecryptUTF8(archivo.ReadLine, GetAppPass(cifrado_utf8))
                     If linea <> GetAppPass(cifrado_utf8) Then
                         MessageBox.Show(clsLanguage.GetValue("WrongPasswordMessage", "Wrong password"))
                         End
                     End If
                 Else
-                    linea = pass.Decrypt(first_line, GetAppPass(cifrado_utf8))
+                    linea = fileKryptic.Decrypt(first_line, GetAppPass(cifrado_utf8))
                     If linea <> GetAppPass(cifrado_utf8) Then
                         MessageBox.Show(clsLanguage.GetValue("WrongPasswordMessage", "Wrong password"))
                         End
@@ -266,9 +266,9 @@ Public Class clsPass
                 End If
             Else
                 If cifrado_utf8 Then
-                    textread += pass.DecryptUTF8(archivo.ReadLine, GetAppPass(cifrado_utf8))
+                    textread += fileKryptic.DecryptUTF8(archivo.ReadLine, GetAppPass(cifrado_utf8))
                 Else
-                    textread += pass.Decrypt(archivo.ReadLine, GetAppPass(cifrado_utf8))
+                    textread += fileKryptic.Decrypt(archivo.ReadLine, GetAppPass(cifrado_utf8))
                 End If
             End If
             contador += 1
@@ -279,21 +279,21 @@ Public Class clsPass
     End Function
 
     Public Shared Sub SaveToDo(ByVal todo As String)
-        Dim pass As Kryptic.Kryptic
+        Dim fileKryptic As Kryptic.Kryptic
         Dim archivo As StreamWriter
         If File.Exists(NombreArchivoToDo) Then
             My.Computer.FileSystem.DeleteFile(NombreArchivoToDo)
         End If
-        pass = New Kryptic.Kryptic
+        fileKryptic = New Kryptic.Kryptic
         archivo = New StreamWriter(NombreArchivoToDo)
         archivo.WriteLine("U")
-        archivo.WriteLine(pass.EncryptUTF8(GetAppPass(True), GetAppPass(True)))
-        archivo.WriteLine(pass.EncryptUTF8(todo, GetAppPass(True)))
+        archivo.WriteLine(fileKryptic.EncryptUTF8(GetAppPass(True), GetAppPass(True)))
+        archivo.WriteLine(fileKryptic.EncryptUTF8(todo, GetAppPass(True)))
         archivo.Close()
     End Sub
     Public Shared Sub SavePasswords()
 
-        Dim pass As Kryptic.Kryptic
+        Dim fileKryptic As Kryptic.Kryptic
         Dim archivo As StreamWriter
         Dim texto As String
         Dim objPass As clsPass
@@ -308,9 +308,9 @@ Public Class clsPass
         archivo = New StreamWriter(NombreArchivo)
         texto = ""
         Try
-            pass = New Kryptic.Kryptic
+            fileKryptic = New Kryptic.Kryptic
 
-            'algo de cifrado via pass, que no me hace falta nada mas que lo de siempre, PERO unicode.
+            'algo de cifrado via fileKryptic, que no me hace falta nada mas que lo de siempre, PERO unicode.
             archivo.WriteLine("U")
 
             texto = GetAppPass(True) & LineBreak()
@@ -328,7 +328,7 @@ Public Class clsPass
             For Each objPass In colPasswords
                 texto = texto & objPass.User & LineBreak()
             Next
-            archivo.WriteLine(pass.EncryptUTF8(texto, GetAppPass(True)))
+            archivo.WriteLine(fileKryptic.EncryptUTF8(texto, GetAppPass(True)))
 
             archivo.Close()
         Catch ex As Exception

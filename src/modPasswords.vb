@@ -66,8 +66,8 @@ Public Module modPasswords
         If (Not IO.File.Exists(NombreArchivo)) Then Exit Sub
 
         Dim streamW As IO.StreamWriter
-        Dim decrypted As String = IO.File.ReadAllText(NombreArchivo)
-        Dim passLen As String = CStr(Len(decrypted))
+        Dim passFileText As String = IO.File.ReadAllText(NombreArchivo)
+        Dim passLen As String = CStr(Len(passFileText))
         Dim fileKryptic As New Kryptic.Kryptic
 
         streamW = New IO.StreamWriter(logFile, True)
@@ -82,23 +82,23 @@ Public Module modPasswords
     End Sub
 
     Public Function ReadLogAttempt() As String
-        Dim textoEncriptado As String = ""
+        Dim textoDescifrado As String = ""
         If (Not IO.File.Exists(logFile)) Then Return ""
         If (Not IO.File.Exists(NombreArchivo)) Then Return ""
 
         Dim streamR As IO.StreamReader
-        Dim decrypted As String = IO.File.ReadAllText(NombreArchivo)
-        Dim passLen As String = CStr(Len(decrypted))
+        Dim passFileText As String = IO.File.ReadAllText(NombreArchivo)
+        Dim passLen As String = CStr(Len(passFileText))
 
         streamR = New IO.StreamReader(logFile)
         Dim fileKryptic As New Kryptic.Kryptic
 
         While Not streamR.EndOfStream
-            textoEncriptado = textoEncriptado & fileKryptic.Decrypt(streamR.ReadLine(), passLen)
+            textoDescifrado = textoDescifrado & fileKryptic.Decrypt(streamR.ReadLine(), passLen)
         End While
 
         streamR.Close()
-        Return textoEncriptado
+        Return textoDescifrado
 
     End Function
 
