@@ -32,8 +32,8 @@ Public Class frmConfig
         Me.StartPosition = FormStartPosition.CenterParent
 
         ' Only a stored value of 1 counts as on; any other value leaves the box unchecked.
-        Me.chkClose.Checked = CBool(IIf(modPasswords.ConfigCloseAfterGrabbingPassword = 1, True, False))
-        Me.chkClean.Checked = CBool(IIf(modPasswords.ConfigCleanClipboardAfterGrabbingPassword = 1, True, False))
+        Me.chkClose.Checked = (modPasswords.ConfigCloseAfterGrabbingPassword = 1)
+        Me.chkClean.Checked = (modPasswords.ConfigCleanClipboardAfterGrabbingPassword = 1)
 
         ' Any stored value other than 0 means view details.
         If modPasswords.ConfigDoubleClickBehavior = 0 Then

@@ -62,7 +62,7 @@ Public Class frmEdit
 
     Private Sub cmdAceptar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAceptar.Click
         If Me.txtPassword.Text <> Me.txtPassword2.Text Then
-            MessageBox.Show((clsLanguage.GetValue("PasswordsDontMatch", "Passwords don't match")))
+            MessageBox.Show(clsLanguage.GetValue("PasswordsDontMatch", "Passwords don't match"))
             Exit Sub
         End If
         If Len(Me.txtNombre.Text) = 0 Then
@@ -70,7 +70,7 @@ Public Class frmEdit
             Exit Sub
         End If
 
-        Dim cPass As New clsPass
+        Dim cPass As clsPass
         'si el nombre ha cambiado habrá que hacer una comprobación más
         If (Not (Me.txtNombre.Text = nombreOriginal)) And ((Not (Me.txtDetail.Text = detailOriginal)) Or (Len(Me.txtDetail.Text) = 0)) Then
             'hay que ver si el nombre a cambiar ya existe
@@ -105,7 +105,6 @@ Public Class frmEdit
         If Not EsNuevo Then
             Dim cPass As New clsPass
             'si cancelamos habrá que recuperar los valores originales
-            cPass = New clsPass
             cPass.SetValores(nombreOriginal, passOriginal, detailOriginal, userOriginal)
             modPasswords.AgregaPassword(cPass)
             clsPass.SavePasswords()

@@ -48,7 +48,6 @@ Public Class frmLanguage
             Exit Sub
         End If
 
-        i = 0
         ' Setting SelectedIndex raises SelectedIndexChanged, which loads and applies the matching
         ' language.
         For i = 0 To cmbLanguage.Items.Count - 1
@@ -70,7 +69,7 @@ Public Class frmLanguage
             modPasswords.language = cmbLanguage.SelectedItem.ToString
             Dim l As clsLanguage = clsLanguage.GetInstance(modPasswords.language)
         End If
-        Passwords.clsPass.SaveConfig()
+        clsPass.SaveConfig()
         Me.Hide()
     End Sub
 

@@ -36,13 +36,11 @@ Public Class frmToDo
     End Sub
 
     Private Sub txt_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkClickedEventArgs) Handles txt.LinkClicked
-        Dim ex As Exception
-
         Try
             ' Any failure to open the link is ignored without a message.
             Diagnostics.Process.Start(e.LinkText)
 
-        Catch ex
+        Catch ex As Exception
         End Try
     End Sub
 End Class
